@@ -18,6 +18,10 @@ Public Class Form1
                 fn = IO.Path.GetFileName(filename)
                 MsgBox(fn, , "Hideit or Fakeit")
                 fi = New FileInfo(filename)
+                If String.Compare(fi.FullName, IO.Path.GetFullPath("c:\hideorfake\" & fn), True) = 0 Then
+                    MsgBox(fn & " is already in c:\hideorfake and is left as it is", , "Hideit or Fakeit")
+                    Continue For
+                End If
                 fs = fi.Length
                 If Directory.Exists("c:\hideorfake") Then
 
