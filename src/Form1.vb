@@ -8,7 +8,6 @@ Imports System.Windows.Forms
 Public Class Form1
     Dim fn As String
     Dim fi As FileInfo
-    Dim txt1 As FileInfo
     Dim fs As Long
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         OpenFileDialog1.Multiselect = True
@@ -29,7 +28,6 @@ Public Class Form1
                     Directory.CreateDirectory("c:\hideorfake")
                 End If
                 Dim x As New System.IO.StreamWriter("c:\hideorfake\" & fn)
-                txt1 = New FileInfo("c:\hideorfake\" & fn)
                 For n As Long = 0 To fs - 1
                     x.Write(" ")
                 Next
