@@ -1,7 +1,7 @@
 Option Explicit On
 
 Imports System
-Imports System.io
+Imports System.IO
 Imports System.Windows.Forms
 
 
@@ -27,11 +27,11 @@ Public Class Form1
                 Else
                     Directory.CreateDirectory("c:\hideorfake")
                 End If
-                Dim x As New System.IO.StreamWriter("c:\hideorfake\" & fn)
+                Dim writer As New System.IO.StreamWriter("c:\hideorfake\" & fn)
                 For n As Long = 0 To fs - 1
-                    x.Write(" ")
+                    writer.Write(" ")
                 Next
-                x.Close()
+                writer.Close()
                 MsgBox("Files created in c:\hideorfake", , "Hideit or Fakeit")
             Next
         End If
